@@ -1,0 +1,56 @@
+Partial Class frmPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuMenuPrincipal As System.Windows.Forms.MenuStrip
+    Friend WithEvents mnuArquivo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuArquivoNovo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNovoImagem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNovoEtiqueta As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuAbrir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSalvar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImprimir As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImpressaoQuantidade As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImpressaoSequencial As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImpressaoListagem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuArqGerar As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGerarManual As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGerarSeq As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGerarListagem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuArqAutenticacao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAutCadAut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAutRemAut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAutAltAut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAutControle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAutConexao As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuArqSair As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCodBarras As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSibologias As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLegendas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMedidas As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCores As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents VerificarLeituraToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEtiqueta As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuModeloEtiqueta As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PropriedadesDeImpressãoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAjuda As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuManual As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuVideos1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSobre As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRenroviaWeb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFale As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuVideos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuManual2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents toolbtnNovo As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ImagemToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EtiquetaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents toolbtnImagem As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ManualToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
