@@ -241,7 +241,7 @@ Partial Public Class frmPrincipal
                     Variaveis.FlagEtiquetaNova = False
                     Variaveis.PNomeEtiqueta = sfdNomeEtiqueta.FileName
                     Me.lblStripNomeArquivo.Text = "Label name: " + Variaveis.PNomeEtiqueta
-                Catch ex As IO.IOException
+                Catch ex As System.IO.IOException
                     Msg = "Could not write the label."
                     MsgBox(Msg, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Error")
                     Variaveis.FlagEtiquetaNova = True
@@ -315,7 +315,7 @@ Partial Public Class frmPrincipal
                     Variaveis.FlagEtiquetaNova = False
                     Variaveis.PNomeEtiqueta = sfdNomeEtiqueta.FileName
                     Me.lblStripNomeArquivo.Text = "Label name: " + Variaveis.PNomeEtiqueta
-                Catch ex As IO.IOException
+                Catch ex As System.IO.IOException
                     Msg = "Could not write the label."
                     MsgBox(Msg, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Error")
                     Variaveis.FlagEtiquetaNova = True
@@ -423,7 +423,7 @@ Partial Public Class frmPrincipal
                     Variaveis.FlagEtiquetaNova = False
                     Variaveis.PNomeEtiqueta = sfdNomeEtiqueta.FileName
                     Me.lblStripNomeArquivo.Text = "Label name: " + Variaveis.PNomeEtiqueta
-                Catch ex As IO.IOException
+                Catch ex As System.IO.IOException
                     Msg = "Could not write the label."
                     MsgBox(Msg, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Error")
                     Variaveis.FlagEtiquetaNova = True
@@ -498,7 +498,7 @@ Partial Public Class frmPrincipal
                 Me.mnuGerarListagem.Enabled = False
                 Me.toolbtnImprimir.Enabled = True
                 Me.toolbtnImagem.Enabled = False
-            Catch ex As IO.IOException
+            Catch ex As System.IO.IOException
                 Msg = "Could not write the label."
                 MsgBox(Msg, CType(MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, MsgBoxStyle), "Error")
                 ' A failed copy marks the label unsaved again, so the print handlers will ask for
