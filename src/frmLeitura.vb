@@ -117,7 +117,7 @@ Public Class frmLeitura
             Case 23
                 ro.Symbology = Symbologies.PDF417
             Case 24
-                ro.Symbology = Symbologies.Code39
+                ro.Symbology = Symbologies.Aztec
         End Select
         brResults = br.ReadBars(ro)
         ' East is tried first. West is tried only when nothing was found, so an image turned 180
