@@ -6,18 +6,21 @@ Imports System.Drawing.Bitmap
 Partial Public Class frmPrincipal
     Inherits System.Windows.Forms.Form
 
-    Private Sub cmdFonte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFonte.Click
+    Private Sub cmdFonte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFonte.Click, cmdFonteTextoLivre.Click
 
         Dim fDialog As New FontDialog
         Dim varFontStyle As FontStyle = FontStyle.Regular
         Dim local As System.Drawing.Font
         Dim vTamanhoFonte As Single
+        ' cmdFonte sets the caption's font and cmdFonteTextoLivre the free text's.
+        Dim fonte As Control = If(sender Is cmdFonteTextoLivre, FontEditTexto, FontEditFonte)
+        Dim tamanho As NumericUpDown = If(sender Is cmdFonteTextoLivre, numTamanhoFonteTexto, numTamanhoFonte)
 
         With fDialog
             .ShowColor = False
             .AllowScriptChange = False
             ' Open the dialog on the current font.
-            .Font = FontEditFonte.Font
+            .Font = fonte.Font
         End With
 
         If fDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -27,13 +30,13 @@ Partial Public Class frmPrincipal
             If fDialog.Font.Strikeout Then varFontStyle = varFontStyle Or FontStyle.Strikeout
             vTamanhoFonte = fDialog.Font.Size
             ' The editor previews the typeface at a fixed 10 points; the chosen size goes to
-            ' numTamanhoFonte instead.
+            ' its size box instead.
             local = New Font(fDialog.Font.Name, 10, varFontStyle)
-            FontEditFonte.Text = fDialog.Font.Name
+            fonte.Text = fDialog.Font.Name
             ' The Single size converts to Decimal and must lie within the control's Minimum and
             ' Maximum, or the assignment throws.
-            numTamanhoFonte.Value = vTamanhoFonte
-            FontEditFonte.Font = local
+            tamanho.Value = vTamanhoFonte
+            fonte.Font = local
         End If
         ' This runs whether or not the dialog was confirmed.
         If Variaveis.FlagChamaDimensao = True Then
@@ -47,9 +50,19 @@ End Class
 ''' Call StartTimer, then StopTimer, before reading ElapsedTime; only StopTimer updates period.
 ''' </summary>
 Public Class HiResTimer
-    ' Declare OS API used to read the high-resolution performance counter.
-    Private Declare Function QueryPerformanceCounter Lib "kernel32.dll" (ByRef lpPerformanceCount As LARGE_INTEGER) As Integer
-    Private Declare Function QueryPerformanceFrequency Lib "kernel32.dll" (ByRef lpFrequency As LARGE_INTEGER) As Integer
+    ' The high-resolution performance counter, read through Stopwatch: on Windows it reads this
+    ' same counter, and it also runs where there is no kernel32.dll (Mono).
+    Private Shared Function QueryPerformanceCounter(ByRef lpPerformanceCount As LARGE_INTEGER) As Integer
+        Return Partes(Stopwatch.GetTimestamp(), lpPerformanceCount)
+    End Function
+    Private Shared Function QueryPerformanceFrequency(ByRef lpFrequency As LARGE_INTEGER) As Integer
+        Return Partes(Stopwatch.Frequency, lpFrequency)
+    End Function
+    Private Shared Function Partes(ByVal valor As Long, ByRef li As LARGE_INTEGER) As Integer
+        li.lowpart = BitConverter.ToInt32(BitConverter.GetBytes(valor), 0)
+        li.highpart = CInt(valor >> 32)
+        Return 1
+    End Function
     Private Structure LARGE_INTEGER
         Public lowpart As Int32
         Public highpart As Int32

@@ -439,7 +439,7 @@ Inherits System.Windows.Forms.Form
                         Dim Num As String
                         Dim DirExistente As String
                         Num = String.Format("{0}", hrt.ElapsedTime)
-                        Folder = System.Windows.Forms.Application.StartupPath & "\temp\"
+                        Folder = System.Windows.Forms.Application.StartupPath & "/temp/"
                         DirExistente = Folder & Num
 
                         ' The temporary file goes in the temp folder under the startup path, named
@@ -449,7 +449,9 @@ Inherits System.Windows.Forms.Form
 
                         ' Image.FromFile keeps the file open for as long as picImage holds this
                         ' image.
-                        picImage.Image = Image.FromFile(System.Windows.Forms.Application.StartupPath & "\temp\" & Num)
+                        picImage.Image = Image.FromFile(System.Windows.Forms.Application.StartupPath & "/temp/" & Num)
+                        ' AutoSize, as Windows does it; Mono leaves a hidden picture box at its old size.
+                        picImage.Size = picImage.Image.Size
 
                         bmSource.Dispose()
                         bmSource = Nothing
@@ -491,7 +493,7 @@ Inherits System.Windows.Forms.Form
                                 ' Extenção
                                 Extension = tam1
                             End If
-                            If letra = "\" Then
+                            If letra = IO.Path.DirectorySeparatorChar Then
                                 ' SaveName.
                                 SaveName = tam1 - 1
                                 ' Difereça entre o diretorio e o arquivo.
@@ -506,7 +508,7 @@ Inherits System.Windows.Forms.Form
                             tam1 = tam1 - 1
                         End While
 
-                        ExtensionName = firstX & "\" & secondX & ".tif"
+                        ExtensionName = firstX & "/" & secondX & ".tif"
 
                         ' FilterIndex is 1-based in the order of the Filter string: 1 TIFF, 2
                         ' JPEG, 3 PNG, 4 PCX, 5 PDF.
@@ -519,7 +521,7 @@ Inherits System.Windows.Forms.Form
                             ' beside the target. The file is written, opened in wkViewer, encoded
                             ' to the chosen format and then deleted. The delete is only reached if
                             ' the encoding did not throw.
-                            ExtensionType = firstX & "\" & secondX & ".ttif"
+                            ExtensionType = firstX & "/" & secondX & ".ttif"
                             bmSource1.Save(ExtensionType, Imaging.ImageFormat.Tiff)
                             wkViewer.Open(ExtensionType)
 
@@ -742,7 +744,9 @@ Inherits System.Windows.Forms.Form
         End If
     End Sub
 
-    Private Sub txtValor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtValor.TextChanged
+    ' The base image's path, like the value, takes effect only when the label is redrawn:
+    ' cmdCaminho_Click redraws after choosing it.
+    Private Sub txtValor_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtValor.TextChanged, txtCaminho.TextChanged
     End Sub
 
     ' -------------------------------------------------------------------------------
@@ -787,28 +791,30 @@ Inherits System.Windows.Forms.Form
     ' -------------------------------------------------------------------------------
     ' Dimensiona legenda
     ' -------------------------------------------------------------------------------
-    Private Sub FontEditFonte_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FontEditFonte.SelectedIndexChanged
-        Dim Name As String = FontEditFonte.Text
+    Private Sub FontEditFonte_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FontEditFonte.SelectedIndexChanged, FontEditTexto.SelectedIndexChanged
+        ' The caption's font editor or the free text's.
+        Dim fonte As Control = CType(sender, Control)
+        Dim Name As String = fonte.Text
         Dim tamFont As Single = 10
-        ' The editor's own font becomes the chosen face at 10 pt Regular. The legend size still
-        ' comes from numTamanhoFonte.
+        ' The editor's own font becomes the chosen face at 10 pt Regular. The size still comes
+        ' from numTamanhoFonte or numTamanhoFonteTexto.
         Dim pFont As New Font(Name, tamFont, FontStyle.Regular) ' coloquei regular aqui
-        FontEditFonte.Font = pFont
+        fonte.Font = pFont
         Call IntDimensao()
     End Sub
 
     ''' <summary>
-    ''' Every appearance control (font size, colours and positions) redraws the preview through
-    ''' IntDimensao.
+    ''' Every appearance control (sizes, font sizes, colours and positions of the barcode, the free
+    ''' text and the base image) redraws the preview through IntDimensao.
     ''' </summary>
-    Private Sub numTamanhoFonte_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numTamanhoFonte.ValueChanged
+    Private Sub numTamanhoFonte_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numTamanhoFonte.ValueChanged, numTamanhoFonteTexto.ValueChanged, numAltura.ValueChanged, numLargura.ValueChanged
         Call IntDimensao()
     End Sub
 
     ' -------------------------------------------------------------------------------
-    ' Troca a cor das barras
+    ' Troca a cor das barras e do texto livre
     ' -------------------------------------------------------------------------------
-    Private Sub ColorEditBarras_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorEditBarras.EditValueChanged
+    Private Sub ColorEditBarras_EditValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ColorEditBarras.EditValueChanged, ColorEditTexto.EditValueChanged
 
         Call IntDimensao()
     End Sub
@@ -819,11 +825,204 @@ Inherits System.Windows.Forms.Form
     End Sub
 
 
-    Private Sub numPosSupCod_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numPosSupCod.ValueChanged
+    Private Sub numPosSupCod_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numPosSupCod.ValueChanged, numPosSupTextoLivre.ValueChanged, numPosSupImagem.ValueChanged
         Call IntDimensao()
     End Sub
 
-    Private Sub numPosLatCod_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numPosLatCod.ValueChanged
+    Private Sub numPosLatCod_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numPosLatCod.ValueChanged, numPosLatTextoLivre.ValueChanged, numPosLatImagem.ValueChanged
+        Call IntDimensao()
+    End Sub
+
+    ' -------------------------------------------------------------------------------
+    ' Troca a simbologia: medidas, dica e exemplo
+    ' -------------------------------------------------------------------------------
+    Private Sub cboSimbologias_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboSimbologias.SelectedIndexChanged
+        Dim index As Integer = cboSimbologias.SelectedIndex
+
+        ' Indices up to PUltimoCod1D are sized in millimetres and may show a caption; higher ones
+        ' take the module size in mils. A label fits the sizes to its template (DetalhesParciais).
+        If index <= PUltimoCod1D Then
+            lblAltura.Text = "Height (mm):"
+            lblLargura.Text = "Width (mm):"
+        Else
+            lblAltura.Text = "Y (mils):"
+            lblLargura.Text = "X (mils):"
+        End If
+        GroupControlLegenda.Enabled = index <= PUltimoCod1D
+        If FlagTipoTrabalho = 1 Then
+            DetalhesParciais()
+        ElseIf index <= PUltimoCod1D Then
+            numAltura.Maximum = 500
+            numLargura.Maximum = 500
+            numAltura.Value = 20
+            numLargura.Value = 30
+        Else
+            numAltura.Maximum = 255
+            numLargura.Maximum = 255
+            numAltura.Value = 3
+            numLargura.Value = 30
+        End If
+
+        ' The hint and the typing limit. The sample itself is written into txtValor by buc, which
+        ' IntDimensao calls.
+        txtValor.MaxLength = 0
+        Select Case index
+            Case 0, 1, 8, 9, 11, 13, 14
+                lblDescricao.Text = "Alphanumeric barcode. Enter any number of characters."
+            Case 2, 10
+                lblDescricao.Text = "Numeric barcode. Enter an even number of digits."
+            Case 3, 7, 12
+                lblDescricao.Text = "Numeric barcode. Enter any number of digits."
+            Case 4
+                lblDescricao.Text = "Numeric barcode. Enter the first 7 digits of the code."
+                txtValor.MaxLength = 7
+            Case 5, 16
+                lblDescricao.Text = "Numeric barcode. Enter the first 12 digits of the code."
+                txtValor.MaxLength = 12
+            Case 6
+                lblDescricao.Text = "Numeric barcode. Enter the first 11 digits of the code."
+                txtValor.MaxLength = 11
+            Case 15
+                lblDescricao.Text = "Numeric barcode. Enter the first 13 digits of the code."
+                txtValor.MaxLength = 13
+            Case 17
+                lblDescricao.Text = "Logistics barcode."
+            Case 18 To 24
+                lblDescricao.Text = "2D barcode alphanumeric."
+        End Select
+        Call IntDimensao()
+    End Sub
+
+    ' -------------------------------------------------------------------------------
+    ' Habilita/Desabilita o texto livre
+    ' -------------------------------------------------------------------------------
+    Private Sub chkTextoLivre_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkTextoLivre.CheckedChanged
+        Dim Incluir As Boolean = chkTextoLivre.Checked
+
+        ' The text, its font, size, colour and position can be edited only while the text is on
+        ' the label. The preview is redrawn in both cases.
+        lblTitTextoEx.Enabled = Incluir
+        txtTextoLivreEx.Enabled = Incluir
+        lblTitCor.Enabled = Incluir
+        ColorEditTexto.Enabled = Incluir
+        lblTitFonte.Enabled = Incluir
+        FontEditTexto.Enabled = Incluir
+        cmdFonteTextoLivre.Enabled = Incluir
+        lblTitTamanho.Enabled = Incluir
+        numTamanhoFonteTexto.Enabled = Incluir
+        GroupControlTexto.Enabled = Incluir
+        lblTitLateral.Enabled = Incluir
+        numPosLatTextoLivre.Enabled = Incluir
+        lblTitSuperior.Enabled = Incluir
+        numPosSupTextoLivre.Enabled = Incluir
+        Call IntDimensao()
+    End Sub
+
+    ' -------------------------------------------------------------------------------
+    ' Texto livre: Enter, ou qualquer alteração, redimensiona a etiqueta
+    ' -------------------------------------------------------------------------------
+    Private Sub txtTextoLivreEx_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtTextoLivreEx.KeyDown
+        If e.KeyCode = Keys.Enter Then
+            Call IntDimensao()
+        End If
+    End Sub
+
+    ' The label, and the temp2.xml a save copies, always hold the text as typed.
+    Private Sub txtTextoLivreEx_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtTextoLivreEx.TextChanged
+        Call IntDimensao()
+    End Sub
+
+    ' -------------------------------------------------------------------------------
+    ' Habilita/Desabilita a imagem base
+    ' -------------------------------------------------------------------------------
+    Private Sub chkImagemBase_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkImagemBase.CheckedChanged
+        Dim Incluir As Boolean = chkImagemBase.Checked
+
+        ' The picture is chosen with cmdCaminho; txtCaminho only shows its path. IntDimensao
+        ' enables the size and position inputs and the padlock with the box.
+        lblCaminho.Enabled = Incluir
+        cmdCaminho.Enabled = Incluir
+        grpImgPreview.Enabled = Incluir
+        GroupControlFigura.Enabled = Incluir
+        ' An empty path cannot be drawn, so a ticked box waits for cmdCaminho_Click to redraw.
+        If Incluir = False Or txtCaminho.Text <> "" Then
+            Call IntDimensao()
+        End If
+    End Sub
+
+    ' -------------------------------------------------------------------------------
+    ' Escolhe a imagem base
+    ' -------------------------------------------------------------------------------
+    Private Sub cmdCaminho_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCaminho.Click
+        Dim abrir As New OpenFileDialog
+        Dim Escala As Double
+
+        With abrir
+            .CheckFileExists = True
+            .Filter = "Images (*.bmp;*.jpg;*.gif;*.png;*.tif)|*.bmp;*.jpg;*.jpeg;*.gif;*.png;*.tif;*.tiff"
+            .FilterIndex = 1
+        End With
+        If abrir.ShowDialog = DialogResult.OK Then
+            ' Preview, proportion (height / width) and path, as lerTemporarioEtiqueta restores them.
+            wkImgPreview.Visible = True
+            wkImgPreview.Open(abrir.FileName)
+            wkImgPreview.AutoZoom = AutoZoomMode.BestFit
+            PProporcao = wkImgPreview.Image.Height / wkImgPreview.Image.Width
+            txtCaminho.Text = abrir.FileName
+
+            ' Evitar imagens maiores que a etiqueta: the label's size in DimensaoEtiqueta's pixels
+            ' (72 a inch) bounds the picture, which starts at its own size, reduced at its
+            ' proportion to fit. FlagChamaDimensao holds the redraw until both sizes are set.
+            Escala = Math.Min(1, Math.Min(PAltura / 25.4 * 72 / wkImgPreview.Image.Height, PLargura / 25.4 * 72 / wkImgPreview.Image.Width))
+            FlagChamaDimensao = False
+            numAlturaImagem.Maximum = CInt(PAltura / 25.4 * 72)
+            numLarguraImagem.Maximum = CInt(PLargura / 25.4 * 72)
+            numAlturaImagem.Value = CInt(wkImgPreview.Image.Height * Escala)
+            numLarguraImagem.Value = CInt(wkImgPreview.Image.Width * Escala)
+            FlagChamaDimensao = True
+            Call IntDimensao()
+        End If
+    End Sub
+
+    ' -------------------------------------------------------------------------------
+    ' Cadeado da imagem base: mantém a proporção
+    ' -------------------------------------------------------------------------------
+    Private Sub chkProporcao_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkProporcao.CheckedChanged
+        ' As AbreCadeado and FechaCadeado swap picCadeado's image, the closed padlock shows while
+        ' the height and width keep the picture's proportion.
+        picComCadeado.Visible = chkProporcao.Checked
+        picSemCadeado.Visible = Not chkProporcao.Checked
+    End Sub
+
+    ' -------------------------------------------------------------------------------
+    ' Tamanho da imagem base
+    ' -------------------------------------------------------------------------------
+    Private Sub numTamanhoImagem_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numAlturaImagem.ValueChanged, numLarguraImagem.ValueChanged
+        ' With the padlock closed the other size follows at PProporcao (height / width). Setting it
+        ' here with FlagChamaDimensao off keeps its own change from coming back; while a label
+        ' loads the flag is off too, and the sizes are taken as saved.
+        If chkProporcao.Checked = True And FlagChamaDimensao = True Then
+            FlagChamaDimensao = False
+            If sender Is numAlturaImagem Then
+                numLarguraImagem.Value = Math.Min(numLarguraImagem.Maximum, CInt(numAlturaImagem.Value / PProporcao))
+            Else
+                numAlturaImagem.Value = Math.Min(numAlturaImagem.Maximum, CInt(numLarguraImagem.Value * PProporcao))
+            End If
+            FlagChamaDimensao = True
+        End If
+        Call IntDimensao()
+    End Sub
+
+    ' -------------------------------------------------------------------------------
+    ' Borracha: recomeça a etiqueta
+    ' -------------------------------------------------------------------------------
+    Private Sub cmdBorracha_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBorracha.Click
+        ' Free text and base image come off, the template list and zoom are reloaded, and the
+        ' label starts again on the default template, as a new label does.
+        chkTextoLivre.Checked = False
+        chkImagemBase.Checked = False
+        resetEtiqueta()
+        SelecaoEtiqueta()
         Call IntDimensao()
     End Sub
 

@@ -1,0 +1,125 @@
+''' <summary>
+''' frmPrincipal's own controls: the symbology, the free text and the base image, as temp2.xml (the
+''' label a save copies to a .bf2) holds them after the form's handlers redraw.
+''' </summary>
+Public Class PrincipalTests
+
+    Private Shared ReadOnly Temp2 As String = Path.Combine(Application.StartupPath, "temp2.xml")
+
+    Private Shared Function Xml(ByVal elemento As String) As String
+        Dim doc As New Xml.XmlDocument
+        doc.Load(Temp2)
+        Return doc.GetElementsByTagName(elemento)(0).InnerText
+    End Function
+
+    ''' <summary>
+    ''' The main form after its start dialogs. A run of the program starts with FlagChamaDimensao
+    ''' off (Load turns it on once it has drawn), whatever a form before this one left.
+    ''' </summary>
+    Private Shared Function Principal() As frmPrincipal
+        FlagChamaDimensao = False
+        Dim p As New frmPrincipal
+        p.Show()
+        Return p
+    End Function
+
+    ''' <summary>In label mode, as frmSelecao's Label sets it.</summary>
+    Private Shared Function Etiqueta() As frmPrincipal
+        Dim p As frmPrincipal = Principal()
+        p.SelecaoEtiqueta()
+        Return p
+    End Function
+
+    <Fact>
+    Public Sub SymbologyChangeSetsSizesSampleAndDrawing()
+        Ui.Run(Sub()
+                   Dim p As frmPrincipal = Principal()
+                   p.cboSimbologias.SelectedIndex = 22
+                   Assert.Equal(255D, p.numAltura.Maximum)
+                   Assert.Equal(3D, p.numAltura.Value)
+                   Assert.Equal("TelraRex The First Name in Barcode", p.txtValor.Text)
+                   Assert.Equal("22", Xml("TipoCod"))
+                   Assert.Equal("3", Xml("AlturaCod"))
+                   p.cboSimbologias.SelectedIndex = 4
+                   Assert.Equal(500D, p.numAltura.Maximum)
+                   Assert.Equal(7, p.txtValor.MaxLength)
+                   Assert.Equal("4", Xml("TipoCod"))
+                   Assert.Equal("20", Xml("AlturaCod"))
+                   p.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FreeTextIsSavedErasedAndReopened()
+        Ui.Run(Sub()
+                   Dim p As frmPrincipal = Etiqueta()
+                   p.chkTextoLivre.Checked = True
+                   Assert.True(p.numTamanhoFonteTexto.Enabled)
+                   p.txtTextoLivreEx.Text = "Lot 7"
+                   p.numTamanhoFonteTexto.Value = 14
+                   p.ColorEditTexto.Color = Color.Red
+                   p.numPosLatTextoLivre.Value = 5
+                   p.numPosSupTextoLivre.Value = 7
+                   Assert.Equal("True", Xml("flg_TextoLivre"))
+                   Assert.Equal("Lot 7", Xml("TextoLivreEx"))
+                   Assert.Equal("14", Xml("TamanhoFonteTextoLivre"))
+                   Assert.Equal("255", Xml("CorTextoLivreR"))
+                   Assert.Equal("5", Xml("PosLatTextoLivre"))
+                   Assert.Equal("7", Xml("possuptextolivre"))
+                   Dim salvo As String = File.ReadAllText(Temp2)
+
+                   p.cmdBorracha.PerformClick()
+                   Assert.Equal("False", Xml("flg_TextoLivre"))
+                   Assert.False(p.txtTextoLivreEx.Enabled)
+
+                   File.WriteAllText(Temp2, salvo)
+                   p.Intermediario()
+                   Assert.True(p.chkTextoLivre.Checked)
+                   Assert.Equal("Lot 7", p.txtTextoLivreEx.Text)
+                   Assert.Equal(14D, p.numTamanhoFonteTexto.Value)
+                   Assert.Equal(7D, p.numPosSupTextoLivre.Value)
+                   Assert.Equal(Color.Red.ToArgb(), p.ColorEditTexto.Color.ToArgb())
+                   p.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BaseImageFitsTheLabelAndKeepsItsProportionUnderThePadlock()
+        Dim imagem As String = Path.Combine(Application.StartupPath, "base.png")
+        Using b As New Bitmap(200, 100)
+            b.Save(imagem, Imaging.ImageFormat.Png)
+        End Using
+        ' The file dialog: the picture's name, then Open.
+        Ui.Responder = Function(f As Form)
+                           Dim abrir = f.Controls.OfType(Of Button)().FirstOrDefault(Function(c) c.Text = "Open")
+                           If abrir Is Nothing Then Return False
+                           f.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = imagem
+                           f.BeginInvoke(Sub() abrir.PerformClick())
+                           Return True
+                       End Function
+        Try
+            Ui.Run(Sub()
+                       Dim p As frmPrincipal = Etiqueta()
+                       p.chkImagemBase.Checked = True
+                       p.XtraTabControl1.SelectedTabPage = p.XtraTabPage6
+                       p.cmdCaminho.PerformClick()
+                       Assert.Equal(imagem, p.txtCaminho.Text)
+                       Assert.True(p.numAlturaImagem.Value <= CInt(PAltura / 25.4 * 72))
+                       Assert.Equal(p.numAlturaImagem.Value * 2, p.numLarguraImagem.Value)
+
+                       p.chkProporcao.Checked = True
+                       p.numAlturaImagem.Value = 20
+                       Assert.Equal("40", Xml("LarguraImagemPixel"))
+                       p.chkProporcao.Checked = False
+                       p.numAlturaImagem.Value = 30
+                       Assert.Equal("30", Xml("AlturaImagemPixel"))
+                       Assert.Equal("40", Xml("LarguraImagemPixel"))
+                       Assert.Equal("True", Xml("flg_ImagemBase"))
+                       Assert.Equal(imagem, Xml("CaminhoImagemBase"))
+                       p.Dispose()
+                   End Sub)
+        Finally
+            Ui.Responder = Nothing
+        End Try
+    End Sub
+End Class
