@@ -111,12 +111,12 @@ Partial Public Class frmPrincipal
                     BarCode.ShowCheckdigit = False
                     BarCode.Caption = objAutenticarCodigo.ValCod(1, myText)
                 Case 2
-                    BarCode.CodeType = AbcnetLib.Abcnet.bCode.UPCA
+                    BarCode.CodeType = AbcnetLib.Abcnet.bCode.cEan13
                     BarCode.AutoCheckdigit = False
                     BarCode.ShowCheckdigit = False
                     BarCode.Caption = objAutenticarCodigo.ValCod(2, myText)
                 Case 3
-                    BarCode.CodeType = AbcnetLib.Abcnet.bCode.UPCA
+                    BarCode.CodeType = AbcnetLib.Abcnet.bCode.cEan13
                     BarCode.AutoCheckdigit = False
                     BarCode.ShowCheckdigit = False
                     BarCode.Caption = objAutenticarCodigo.ValCod(3, myText)
@@ -356,13 +356,15 @@ Partial Public Class frmPrincipal
 
                 Dim saveFiletemp As String = String.Format("{0}", t.ElapsedTime)
 
-                TempFileName = Application.StartupPath & "\temp\" & saveFiletemp
+                TempFileName = Application.StartupPath & "/temp/" & saveFiletemp
 
                 bImageCode.Save(TempFileName, ImageFormat.Tiff)
 
                 ' Image.FromFile keeps this file open for as long as picImage shows the image. The
                 ' final composition is therefore written to a separate file.
-                picImage.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\temp\" & saveFiletemp)
+                picImage.Image = System.Drawing.Image.FromFile(Application.StartupPath & "/temp/" & saveFiletemp)
+                ' AutoSize, as Windows does it; Mono leaves a hidden picture box at its old size.
+                picImage.Size = picImage.Image.Size
 
                 bImageCode.Dispose()
                 bImageCode = Nothing
@@ -381,7 +383,7 @@ Partial Public Class frmPrincipal
                 ' The resolution is set before saving so that temp.tif carries PDpi.
                 bImage.SetResolution(CSng(PDpi), CSng(PDpi))
 
-                TempFileName = Application.StartupPath & "\temp\"   ''''save the created image as Tiff format''''
+                TempFileName = Application.StartupPath & "/temp/"   ''''save the created image as Tiff format''''
                 ' temp.tif has a fixed name and is overwritten on every call.
                 Dim saveFile As String = TempFileName & "temp.tif"
                 bImage.Save(saveFile, ImageFormat.Tiff)

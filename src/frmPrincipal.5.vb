@@ -338,12 +338,12 @@ Partial Public Class frmPrincipal
             Case 18
                 'Vamos dar o valor / Tipo de codificação ao código 2D
                 BarCode2D.StartMode = 0
-                BarCode2D.CodeType = Abcnet2d.bCode.DataMatrix
+                BarCode2D.CodeType = Abcnet2d.bCode.bDataMatrix
                 BarCode2D.Caption = Autenticacao.ValCod(18, ValorExCod)
             Case 19
                 'Vamos dar o valor / Tipo de codificação ao código 2D
                 BarCode2D.StartMode = 0
-                BarCode2D.CodeType = Abcnet2d.bCode.PDF417
+                BarCode2D.CodeType = Abcnet2d.bCode.bPDF417
                 BarCode2D.Caption = Autenticacao.ValCod(19, ValorExCod)
             Case 20
                 'Vamos dar o valor / Tipo de codificação ao código 2D
@@ -353,7 +353,7 @@ Partial Public Class frmPrincipal
             Case 21
                 'Vamos dar o valor / Tipo de codificação ao código 2D
                 BarCode2D.StartMode = 0
-                BarCode2D.CodeType = Abcnet2d.bCode.Aztec
+                BarCode2D.CodeType = Abcnet2d.bCode.bAztec
                 BarCode2D.Caption = Autenticacao.ValCod(21, ValorExCod)
             Case 22
                 'Vamos dar o valor / Tipo de codificação ao código 2D
@@ -368,7 +368,7 @@ Partial Public Class frmPrincipal
             Case 24
                 'Vamos dar o valor / Tipo de codificação ao código 2D
                 BarCode2D.StartMode = 0
-                BarCode2D.CodeType = Abcnet2d.bCode.Maxicode
+                BarCode2D.CodeType = Abcnet2d.bCode.bAzcA
                 BarCode2D.Caption = Autenticacao.ValCod(24, ValorExCod)
         End Select
 
