@@ -51,8 +51,8 @@ Public Class BarcodeTests
         Ui.Run(Sub()
                    Dim p = Principal()
                    ' 2D: X 30 mils, Y 3; the Data Matrix entry.
-                   Dim img = Preview(p, 21, "TelraRex The First Name in Barcode", 3, 30)
-                   Assert.Equal("TelraRex The First Name in Barcode", Ler(img, BarcodeFormat.DATA_MATRIX).Text)
+                   Dim img = Preview(p, 21, "BarraFacil2D Data Matrix sample", 3, 30)
+                   Assert.Equal("BarraFacil2D Data Matrix sample", Ler(img, BarcodeFormat.DATA_MATRIX).Text)
                    Assert.Equal(CInt(p.BarCode2D.ImageWidth), img.Width)
                End Sub)
     End Sub

@@ -37,7 +37,9 @@ Public Class PrincipalTests
                    p.cboSimbologias.SelectedIndex = 22
                    Assert.Equal(255D, p.numAltura.Maximum)
                    Assert.Equal(3D, p.numAltura.Value)
-                   Assert.Equal("TelraRex The First Name in Barcode", p.txtValor.Text)
+                   ' buc's 2D sample, a sentence, took the place of the EAN 13 digits.
+                   Assert.Contains(" ", p.txtValor.Text)
+                   Assert.Equal(p.txtValor.Text, Xml("ValorExCod"))
                    Assert.Equal("22", Xml("TipoCod"))
                    Assert.Equal("3", Xml("AlturaCod"))
                    p.cboSimbologias.SelectedIndex = 4
