@@ -166,7 +166,7 @@ Public Class frmImpArqExcel
                 'trabalho com etiqueta pronta a partir de banco de dados 
             Case 1
                 'desenho de etiqueta
-                y = g_frmImprimir.flexGrid.Rows.Count
+                y = g_frmImpArquivoNovo.flexGrid.Rows.Count
                 g_frmImpArquivoNovo.flexGrid.RemoveItem(y - 1)
         End Select
 
@@ -182,8 +182,10 @@ Public Class frmImpArqExcel
 
 trataerro:
         ' Errors 91, 13 and 5 resume at the statement after the one that failed, so reading
-        ' carries on. Any other error is rethrown to cmdImportar_Click, which turns OleDbException
-        ' and ArgumentException into messages.
+        ' carries on. An OleDbException (number 5 too: a column name the sheet lacks) and any other
+        ' error are rethrown to cmdImportar_Click, which turns OleDbException and ArgumentException
+        ' into messages; resuming after it would loop on the reader that never came.
+        If TypeOf Err.GetException() Is OleDbException Then Throw Err.GetException()
         If Err.Number = 91 Then
             Resume Next
         End If

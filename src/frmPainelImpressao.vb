@@ -444,7 +444,7 @@ Public Class frmPainelImpressao
                         BarCode.Caption = autobars.ValCod(0, StrAut)
 
                     Case Is = 1 'EAN13
-                        BarCode.CodeType = ABCNetLib.Abcnet.bCode.EAN13
+                        BarCode.CodeType = ABCNetLib.Abcnet.bCode.cUpcae
                         BarCode.AutoCheckdigit = False
                         BarCode.ShowCheckdigit = False
                         BarCode.Caption = autobars.ValCod(1, StrAut)
@@ -516,7 +516,7 @@ Public Class frmPainelImpressao
                         BarCode.Caption = autobars.ValCod(12, StrAut)
 
                     Case Is = 13 'UPC-E0
-                        BarCode.CodeType = ABCNetLib.Abcnet.bCode.UPCE
+                        BarCode.CodeType = ABCNetLib.Abcnet.bCode.cPharma
                         BarCode.AutoCheckdigit = True
                         BarCode.ShowCheckdigit = False
                         BarCode.Caption = autobars.ValCod(13, StrAut)
@@ -639,7 +639,10 @@ Public Class frmPainelImpressao
                     ' gr is created once per label and disposed in whichever branch runs.
                     gr.Dispose()
                     picBarCode.BackColor = System.Drawing.Color.White
-                    ev.Graphics.DrawImage(BarCode.Barcode(ev.Graphics), pointFA)
+                    ' Drawn at the image's size in millimetres, as Windows does: Mono would take each
+                    ' pixel for a millimetre.
+                    Dim imgCod As Image = BarCode.Barcode(ev.Graphics)
+                    ev.Graphics.DrawImage(imgCod, New RectangleF(pointFA, New SizeF(imgCod.Width * 25.4 / imgCod.HorizontalResolution, imgCod.Height * 25.4 / imgCod.VerticalResolution)))
                 Else
                     If flg_Espelhar = True Then
                         BarCode2D.Mirror = True
@@ -654,7 +657,8 @@ Public Class frmPainelImpressao
                     picBarCode.Image = BarCode2D.Barcode(gr)
                     gr.Dispose()
                     picBarCode.BackColor = System.Drawing.Color.White
-                    ev.Graphics.DrawImage(BarCode2D.Barcode(ev.Graphics), pointF2D)
+                    Dim imgCod2D As Image = BarCode2D.Barcode(ev.Graphics)
+                    ev.Graphics.DrawImage(imgCod2D, New RectangleF(pointF2D, New SizeF(imgCod2D.Width * 25.4 / imgCod2D.HorizontalResolution, imgCod2D.Height * 25.4 / imgCod2D.VerticalResolution)))
 
                 End If
 
@@ -1075,8 +1079,12 @@ Public Class frmPainelImpressao
             CType(PrintPreview.Controls(1), ToolStrip).Items.RemoveAt(0)
 
             PrintPreview.ShowIcon = False
+            ' Mono's preview leaves its own print controller on the document, and Print would
+            ' then print nothing: the document gets its controller back after the preview.
+            Dim controle As Printing.PrintController = printDocument.PrintController
             PrintPreview.Document = printDocument
             PrintPreview.ShowDialog()
+            printDocument.PrintController = controle
             ' The loop body always ends here, so the preview dialog opens at most once.
             Exit While
         End While

@@ -1,0 +1,106 @@
+''' <summary>
+''' Sequential EAN 128 labels (PTipoImpressao 6): the fixed part (its AIs) followed by Quantity
+''' numbers from the initial value on, each Increment apart and as wide as the initial value.
+''' frmPainelImpressao reads flexGrid through the g_ field: one row a value, column 0 the
+''' number of labels (1), column 1 the value and, when the label has free text, column 2 the text.
+''' </summary>
+Public Class frmImpSeqEan128
+
+    Dim ds As New DataSet
+    Dim flg_TextoLivre As Boolean
+    Dim TextoLivreEx As String
+
+    Private Sub leTemporario()
+        Dim sArqTemp As String = Application.StartupPath & "\temp2.xml"
+        Try
+            ds.ReadXml(sArqTemp)
+            flg_TextoLivre = ds.Tables(2).Rows(0).Item("flg_TextoLivre")
+            TextoLivreEx = ds.Tables(2).Rows(0).Item("TextoLivreEx")
+        Catch ex As System.IO.FileNotFoundException
+            Dim err As String = "Unable to open the temporary file. This program will be closed."
+            MsgBox(err, MsgBoxStyle.Critical, "Error")
+            FlagEtiquetaNova = False
+            ds = Nothing
+            End
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Header row 0 and the columns frmPainelImpressao reads. Column 2 exists only with free text.
+    ''' </summary>
+    Private Sub montaGrid()
+        With flexGrid
+            .Rows.Count = 1
+            If flg_TextoLivre = True Then
+                .Cols.Count = 3
+                .Cols(2).Name = "Text"
+            Else
+                .Cols.Count = 2
+            End If
+            .Cols(0).Name = "Labels"
+            .Cols(1).Name = "Barcode"
+            For intLoop As Integer = 0 To .Cols.Count - 1
+                .Cols(intLoop).DataType = GetType(String)
+                .Item(0, intLoop) = .Cols(intLoop).Name
+            Next intLoop
+        End With
+    End Sub
+
+    Private Sub frmImpSeqEan128_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        g_frmImpSeqEan128 = Me
+        Me.Width = 418
+        Me.Height = 373
+
+        Cursor.Current = Cursors.WaitCursor
+        leTemporario()
+        montaGrid()
+        txtTextoLivre.Text = TextoLivreEx
+        lblTextoLivre.Enabled = flg_TextoLivre
+        txtTextoLivre.Enabled = flg_TextoLivre
+        Cursor.Current = Cursors.Default
+    End Sub
+
+    Private Sub cmdImprimir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImprimir.Click
+        ErrorProvider1.SetError(txtValorInicial, "")
+        ErrorProvider1.SetError(txtQuantidade, "")
+        If txtValorInicial.Text = "" Then
+            ErrorProvider1.SetError(txtValorInicial, "Required field.")
+            Exit Sub
+        End If
+        If txtQuantidade.Text = "" Then
+            ErrorProvider1.SetError(txtQuantidade, "Required field.")
+            Exit Sub
+        End If
+
+        ' ValCod checks each value against the AI table as it does for the label. A value it refuses
+        ' (it says why) stops here.
+        Dim autobars As AutenticarCodigo = New AutenticarCodigo
+        Dim Valor As Decimal = Val(txtValorInicial.Text)
+        Dim Formato As String = New String("0"c, Len(txtValorInicial.Text))
+        Dim Quant As Integer = Val(txtQuantidade.Text)
+        Dim Codigo As String
+
+        montaGrid()
+        flexGrid.Rows.Count = Quant + 1
+        For linha As Integer = 1 To Quant
+            Codigo = txtPrefixo.Text & Format(Valor, Formato)
+            If autobars.ValCod(17, Codigo) = "" Then
+                Exit Sub
+            End If
+            flexGrid.SetData(linha, 0, "1")
+            flexGrid.SetData(linha, 1, Codigo)
+            If flg_TextoLivre = True Then
+                flexGrid.SetData(linha, 2, txtTextoLivre.Text)
+            End If
+            Valor = Valor + numIncremento.Value
+        Next linha
+
+        Dim frm As New frmPainelImpressao
+        frm.StartPosition = FormStartPosition.CenterParent
+        frm.ShowDialog(Me)
+    End Sub
+
+    Private Sub cmdFechar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdFechar.Click
+        Me.Close()
+    End Sub
+End Class
