@@ -8,11 +8,10 @@ Public Class BarcodeTests
 
     ''' <summary>
     ''' The main window in image mode, loaded as a run of the program loads it (its start dialogs
-    ''' are closed by Ui); a run starts with FlagChamaDimensao off, whatever a form before left.
+    ''' are closed by Ui).
     ''' </summary>
     Private Shared Function Principal() As frmPrincipal
-        FlagChamaDimensao = False
-        Dim p As New frmPrincipal
+        Dim p As frmPrincipal = Ui.NovoPrincipal()
         p.Show()
         FlagTipoTrabalho = 0
         Return p

@@ -8,19 +8,13 @@ Public Class InicioTests
 
     Private Shared ReadOnly Conf As String = Path.Combine(Application.StartupPath, "conf.xml")
 
-    ''' <summary>A main form as a fresh run builds it (another test's Load leaves FlagChamaDimensao set).</summary>
-    Private Shared Function Nova() As frmPrincipal
-        FlagChamaDimensao = False
-        Return New frmPrincipal
-    End Function
-
     <Fact>
     Public Sub StartWithTheShippedConfIsTheDemo()
         BarSerial = "x"
         BarSerial2 = "y"
         Ui.Fechados.Clear()
         Ui.Run(Sub()
-                   Dim p = Nova()
+                   Dim p = Ui.NovoPrincipal()
                    p.Show()
                    Assert.Equal("", BarSerial)
                    Assert.Equal("", BarSerial2)
@@ -43,7 +37,7 @@ Public Class InicioTests
                        End Function
         Try
             Ui.Run(Sub()
-                       Dim p = Nova()
+                       Dim p = Ui.NovoPrincipal()
                        p.Show()
                        Assert.Equal(1, FlagTipoTrabalho)
                        Assert.NotEqual(0, p.cboModeloEtiqueta.Items.Count)
@@ -61,7 +55,7 @@ Public Class InicioTests
         Try
             Ui.Run(Sub()
                        Dim cultura As CultureInfo = Thread.CurrentThread.CurrentCulture
-                       Dim p = Nova()
+                       Dim p = Ui.NovoPrincipal()
                        Try
                            For Each nome As String In {"en-US", "pt-BR"}
                                Thread.CurrentThread.CurrentCulture = New CultureInfo(nome)
@@ -93,7 +87,7 @@ Public Class InicioTests
                        prop.numMargem.Value = 3.5D
                        prop.cmdOk.PerformClick()
                        MargemImpressora = 0
-                       Dim p = Nova()
+                       Dim p = Ui.NovoPrincipal()
                        p.LerMargem()
                        Assert.Equal(3.5, MargemImpressora)
                        p.Dispose()

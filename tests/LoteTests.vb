@@ -4,19 +4,13 @@
 ''' </summary>
 Public Class LoteTests
 
-    ''' <summary>Image mode, as a fresh start has it before frmPrincipal's Load (another test's Load leaves FlagChamaDimensao set).</summary>
-    Private Shared Sub Novo()
-        FlagTipoTrabalho = 0
-        FlagChamaDimensao = False
-    End Sub
-
     <Fact>
     Public Sub ExcelImportFillsTheList()
         Dim arquivo As String = Path.Combine(Path.GetTempPath(), "lote-teste.xlsx")
         ImpressaoTests.EscreveXlsx(arquivo, {"Code"}, {"789100000001"}, {"789100000002"}, {"789100000003"})
-        Novo()
+        FlagTipoTrabalho = 0
         Ui.Run(Sub()
-                   g_frmPrincipal = New frmPrincipal
+                   g_frmPrincipal = Ui.NovoPrincipal()
                    Dim lista As New frmListagem
                    lista.Show()
                    ' As frmListagem's Import button does once the file is chosen.
@@ -47,10 +41,10 @@ Public Class LoteTests
                            seq.cmdFechar.PerformClick()
                            Return True
                        End Function
-        Novo()
+        FlagTipoTrabalho = 0
         Try
             Ui.Run(Sub()
-                       Dim p As New frmPrincipal
+                       Dim p As frmPrincipal = Ui.NovoPrincipal()
                        p.Show()
                        p.cboSimbologias.SelectedIndex = 5
                        p.mnuGerarSeq.PerformClick()

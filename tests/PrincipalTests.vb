@@ -13,12 +13,10 @@ Public Class PrincipalTests
     End Function
 
     ''' <summary>
-    ''' The main form after its start dialogs. A run of the program starts with FlagChamaDimensao
-    ''' off (Load turns it on once it has drawn), whatever a form before this one left.
+    ''' The main form after its start dialogs.
     ''' </summary>
     Private Shared Function Principal() As frmPrincipal
-        FlagChamaDimensao = False
-        Dim p As New frmPrincipal
+        Dim p As frmPrincipal = Ui.NovoPrincipal()
         p.Show()
         Return p
     End Function

@@ -14,6 +14,15 @@ Friend Module Ui
     Public ReadOnly Fechados As New List(Of String)
     Public Responder As Func(Of Form, Boolean)
 
+    ''' <summary>
+    ''' The main window as a run of the program builds it: a run starts with FlagChamaDimensao off
+    ''' (Load turns it on once it has drawn), whatever a form before this one left.
+    ''' </summary>
+    Public Function NovoPrincipal() As frmPrincipal
+        FlagChamaDimensao = False
+        Return New frmPrincipal
+    End Function
+
     Public Sub Run(ByVal acao As Action)
         If Marshal Is Nothing Then
             Dim pronto As New ManualResetEvent(False)
