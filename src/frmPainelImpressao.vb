@@ -345,6 +345,17 @@ Public Class frmPainelImpressao
     End Sub
 
 
+    ''' <summary>
+    ''' DrawString at a place in millimetres. Mono's graphics library places text in device pixels
+    ''' whatever the page unit, so the text is drawn in pixels at the place the millimetres give,
+    ''' where Windows draws it too.
+    ''' </summary>
+    Private Sub DrawStringMm(ByVal g As Graphics, ByVal texto As String, ByVal fonte As Font, ByVal pincel As Brush, ByVal local As RectangleF)
+        g.PageUnit = GraphicsUnit.Pixel
+        g.DrawString(texto, fonte, pincel, New RectangleF(local.X * g.DpiX / 25.4F, local.Y * g.DpiY / 25.4F, local.Width * g.DpiX / 25.4F, local.Height * g.DpiY / 25.4F))
+        g.PageUnit = GraphicsUnit.Millimeter
+    End Sub
+
     Private Sub printDocument_PrintPage(ByVal sender As Object, ByVal ev As System.Drawing.Printing.PrintPageEventArgs) Handles printDocument.PrintPage
 
         ' Every position and size on the page is in millimetres.
@@ -382,7 +393,7 @@ Public Class frmPainelImpressao
 
                     ev.Graphics.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
                     Dim rectTexto As New Rectangle(ValX, ValY, Largura, Altura)
-                    ev.Graphics.DrawString(demoText, Me.Font, System.Drawing.Brushes.Black, rectTexto)
+                    DrawStringMm(ev.Graphics, demoText, Me.Font, System.Drawing.Brushes.Black, rectTexto)
 
                 End If
                 'Inclui imagem de fundo na etiqueta    
@@ -678,7 +689,7 @@ Public Class frmPainelImpressao
                     fonteTexto = New Drawing.Font(FonteTextoLivre, TamanhoFonteTextoLivre, EstiloTextoLivre, GraphicsUnit.Point)
                     cor1 = New System.Drawing.SolidBrush(Drawing.Color.FromArgb(CorTextoLivreR, CorTextoLivreG, CorTextoLivreB))
 
-                    ev.Graphics.DrawString(StrAut, fonteTexto, cor1, pointFAA)
+                    DrawStringMm(ev.Graphics, StrAut, fonteTexto, cor1, New RectangleF(pointFAA, SizeF.Empty))
 
                 End If
 
