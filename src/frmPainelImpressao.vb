@@ -346,13 +346,17 @@ Public Class frmPainelImpressao
 
 
     ''' <summary>
-    ''' DrawString at a place in millimetres. Mono's graphics library places text in device pixels
-    ''' whatever the page unit, so the text is drawn in pixels at the place the millimetres give,
-    ''' where Windows draws it too.
+    ''' DrawString at a place in millimetres. Mono's graphics library places text in device units
+    ''' whatever the page unit: pixels on the preview's bitmap, but points (1/72 inch) on the
+    ''' printer's page, whose DpiX gives the printer's resolution instead. So the text is drawn in
+    ''' that unit at the place the millimetres give, where Windows draws it too.
     ''' </summary>
     Private Sub DrawStringMm(ByVal g As Graphics, ByVal texto As String, ByVal fonte As Font, ByVal pincel As Brush, ByVal local As RectangleF)
-        g.PageUnit = GraphicsUnit.Pixel
-        g.DrawString(texto, fonte, pincel, New RectangleF(local.X * g.DpiX / 25.4F, local.Y * g.DpiY / 25.4F, local.Width * g.DpiX / 25.4F, local.Height * g.DpiY / 25.4F))
+        Dim previa As Boolean = printDocument.PrintController.IsPreview
+        g.PageUnit = If(previa, GraphicsUnit.Pixel, GraphicsUnit.Point)
+        Dim kx As Single = If(previa, g.DpiX, 72.0F) / 25.4F
+        Dim ky As Single = If(previa, g.DpiY, 72.0F) / 25.4F
+        g.DrawString(texto, fonte, pincel, New RectangleF(local.X * kx, local.Y * ky, local.Width * kx, local.Height * ky))
         g.PageUnit = GraphicsUnit.Millimeter
     End Sub
 
