@@ -6,7 +6,7 @@ Public Class ImagemTests
 
     ''' <summary>The main window as the program loads it, in image mode, EAN 13 of the given width (mm).</summary>
     Private Shared Function Principal(ByVal largura As Integer, ByVal valor As String) As frmPrincipal
-        If g_frmPrincipal Is Nothing OrElse g_frmPrincipal.IsDisposed Then Ui.NovoPrincipal().Show()
+        Ui.NovoPrincipal().Show()
         FlagTipoTrabalho = 0
         With g_frmPrincipal
             ' Choosing EAN 13 again writes its type into temp2.xml, which frmLeitura reads.

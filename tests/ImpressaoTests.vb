@@ -184,7 +184,7 @@ Public Class ImpressaoTests
         PTipoImpressao = 3
         Dim campo = Function(f As frmPainelImpressao, nome As String) GetType(frmPainelImpressao).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
         Ui.Run(Sub()
-                   If g_frmPrincipal Is Nothing Then g_frmPrincipal = Ui.NovoPrincipal()
+                   If g_frmPrincipal Is Nothing OrElse g_frmPrincipal.IsDisposed Then g_frmPrincipal = Ui.NovoPrincipal()
                    ' Two full sheets and two labels on a third.
                    Dim frm As New frmImpQuant
                    frm.Show()
