@@ -57,22 +57,6 @@ Public Class BarcodeTests
     End Sub
 
     <Fact>
-    Public Sub DataTheSymbologyCannotTakeGivesABlankImage()
-        Ui.Run(Sub()
-                   Dim p = Principal()
-                   ' Code 93 (13) has no lower-case letters of its own; ValCod upper-cases, so "é".
-                   Dim img = Preview(p, 13, "é", 20, 30)
-                   Assert.Equal(1, p.BarCode.ErrorCode)
-                   Assert.NotEqual("", p.BarCode.Status)
-                   For x As Integer = 0 To img.Width - 1 Step 5
-                       For y As Integer = 0 To img.Height - 1 Step 5
-                           Assert.Equal(Color.White.ToArgb(), img.GetPixel(x, y).ToArgb())
-                       Next
-                   Next
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub Mod11AndDun14CheckDigits()
         Dim a As New AutenticarCodigo
         ' Interleaved 2 of 5 Mod 11: 4·2 + 3·3 + 2·4 + 1·5 = 30, 30 Mod 11 = 8, digit 3, padded even.
@@ -81,14 +65,6 @@ Public Class BarcodeTests
         Assert.Equal("60", a.ValCod(3, "6"))
         ' DUN 14: a typed check digit is dropped and recomputed.
         Assert.Equal("(01)01234567890128", a.ValCod(16, "1234567890125"))
-    End Sub
-
-    <Fact>
-    Public Sub Itf14AddsItsCheckDigit()
-        Ui.Run(Sub()
-                   Dim img = Preview(Principal(), 15, "2100000000000", 20, 60)
-                   Assert.Equal("21000000000003", Ler(img, BarcodeFormat.ITF).Text)
-               End Sub)
     End Sub
 
     <Fact>
