@@ -6,45 +6,7 @@
 ''' </summary>
 Public Class frmImpArquivoNovo
 
-    Dim ds As New DataSet
     Dim flg_TextoLivre As Boolean
-
-    Private Sub leTemporario()
-        Dim sArqTemp As String = Application.StartupPath & "\temp2.xml"
-        Try
-            ds.ReadXml(sArqTemp)
-            flg_TextoLivre = ds.Tables(2).Rows(0).Item("flg_TextoLivre")
-        Catch ex As System.IO.FileNotFoundException
-            Dim err As String = "Unable to open the temporary file. This program will be closed."
-            MsgBox(err, MsgBoxStyle.Critical, "Error")
-            FlagEtiquetaNova = False
-            ds = Nothing
-            End
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Header row 0, the columns frmPainelImpressao reads (column 2 only with free text) and one
-    ''' empty row, the one frmImpArqExcel fills first.
-    ''' </summary>
-    Private Sub montaGrid()
-        With flexGrid
-            .Rows.Count = 1
-            If flg_TextoLivre = True Then
-                .Cols.Count = 3
-                .Cols(2).Name = "Text"
-            Else
-                .Cols.Count = 2
-            End If
-            .Cols(0).Name = "Labels"
-            .Cols(1).Name = "Barcode"
-            For intLoop As Integer = 0 To .Cols.Count - 1
-                .Cols(intLoop).DataType = GetType(String)
-                .Item(0, intLoop) = .Cols(intLoop).Name
-            Next intLoop
-            .Rows.Count = 2
-        End With
-    End Sub
 
     Private Sub frmImpArquivoNovo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         g_frmImpArquivoNovo = Me
@@ -52,8 +14,10 @@ Public Class frmImpArquivoNovo
         Me.Height = 341
 
         Cursor.Current = Cursors.WaitCursor
-        leTemporario()
-        montaGrid()
+        Dim ds As DataSet = LerTemp2()
+        flg_TextoLivre = ds.Tables(2).Rows(0).Item("flg_TextoLivre")
+        MontaGrid(flexGrid, flg_TextoLivre)
+        flexGrid.Rows.Count = 2
         Cursor.Current = Cursors.Default
     End Sub
 
@@ -75,7 +39,8 @@ Public Class frmImpArquivoNovo
         End With
         If ofdArquivo.ShowDialog() = Windows.Forms.DialogResult.OK Then
             PNomeArquivo = ofdArquivo.FileName
-            montaGrid()
+            MontaGrid(flexGrid, flg_TextoLivre)
+            flexGrid.Rows.Count = 2
             Dim frm As New frmImpArqExcel
             frm.StartPosition = FormStartPosition.CenterParent
             frm.ShowDialog(Me)

@@ -6,45 +6,8 @@
 ''' </summary>
 Public Class frmImpSeqEan128
 
-    Dim ds As New DataSet
     Dim flg_TextoLivre As Boolean
     Dim TextoLivreEx As String
-
-    Private Sub leTemporario()
-        Dim sArqTemp As String = Application.StartupPath & "\temp2.xml"
-        Try
-            ds.ReadXml(sArqTemp)
-            flg_TextoLivre = ds.Tables(2).Rows(0).Item("flg_TextoLivre")
-            TextoLivreEx = ds.Tables(2).Rows(0).Item("TextoLivreEx")
-        Catch ex As System.IO.FileNotFoundException
-            Dim err As String = "Unable to open the temporary file. This program will be closed."
-            MsgBox(err, MsgBoxStyle.Critical, "Error")
-            FlagEtiquetaNova = False
-            ds = Nothing
-            End
-        End Try
-    End Sub
-
-    ''' <summary>
-    ''' Header row 0 and the columns frmPainelImpressao reads. Column 2 exists only with free text.
-    ''' </summary>
-    Private Sub montaGrid()
-        With flexGrid
-            .Rows.Count = 1
-            If flg_TextoLivre = True Then
-                .Cols.Count = 3
-                .Cols(2).Name = "Text"
-            Else
-                .Cols.Count = 2
-            End If
-            .Cols(0).Name = "Labels"
-            .Cols(1).Name = "Barcode"
-            For intLoop As Integer = 0 To .Cols.Count - 1
-                .Cols(intLoop).DataType = GetType(String)
-                .Item(0, intLoop) = .Cols(intLoop).Name
-            Next intLoop
-        End With
-    End Sub
 
     Private Sub frmImpSeqEan128_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         g_frmImpSeqEan128 = Me
@@ -52,8 +15,10 @@ Public Class frmImpSeqEan128
         Me.Height = 373
 
         Cursor.Current = Cursors.WaitCursor
-        leTemporario()
-        montaGrid()
+        Dim ds As DataSet = LerTemp2()
+        flg_TextoLivre = ds.Tables(2).Rows(0).Item("flg_TextoLivre")
+        TextoLivreEx = ds.Tables(2).Rows(0).Item("TextoLivreEx")
+        MontaGrid(flexGrid, flg_TextoLivre)
         txtTextoLivre.Text = TextoLivreEx
         lblTextoLivre.Enabled = flg_TextoLivre
         txtTextoLivre.Enabled = flg_TextoLivre
@@ -80,7 +45,7 @@ Public Class frmImpSeqEan128
         Dim Quant As Integer = Val(txtQuantidade.Text)
         Dim Codigo As String
 
-        montaGrid()
+        MontaGrid(flexGrid, flg_TextoLivre)
         flexGrid.Rows.Count = Quant + 1
         For linha As Integer = 1 To Quant
             Codigo = txtPrefixo.Text & Format(Valor, Formato)
