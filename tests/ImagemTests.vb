@@ -34,11 +34,16 @@ Public Class ImagemTests
                        Dim p = Principal(30, "789123456789")
                        For tipo As Integer = 0 To 4
                            Dim t As Integer = tipo
-                           ' As a user: the type of file, then the name, then Save.
+                           ' As a user: the type of file (the dialog lists the folder again, so
+                           ' Ui comes back a second later), then the name, then Save.
                            Ui.Responder = Function(f As Form)
                                               If f.Text <> "Save As" Then Return False
                                               Dim combos = f.Controls.OfType(Of ComboBox)()
-                                              combos.First(Function(c) c.Text.StartsWith("TIFF")).SelectedIndex = t
+                                              Dim tipos = combos.First(Function(c) c.Items.Cast(Of Object)().Any(Function(item) item.ToString().StartsWith("TIFF")))
+                                              If tipos.SelectedIndex <> t Then
+                                                  tipos.SelectedIndex = t
+                                                  Return True
+                                              End If
                                               combos.First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = Path.Combine(pasta, "code")
                                               f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
                                               Return True

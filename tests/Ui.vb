@@ -44,14 +44,30 @@ Friend Module Ui
         Marshal.Invoke(acao)
     End Sub
 
+    Private ReadOnly Vistos As New Dictionary(Of Form, Date)
+
     Private Sub FechaDialogos(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
             If Not f.Modal Then Continue For
-            If Responder IsNot Nothing AndAlso Responder(f) Then Continue For
+            ' Mono's file dialogs make thumbnails of the folder's images in a thread that locks up
+            ' or fails when the dialog is answered meanwhile: a file dialog is answered a second
+            ' after it opened, or after the last answer given to it.
+            If TemLista(f) Then
+                If Not Vistos.ContainsKey(f) Then Vistos(f) = Date.Now
+                If Date.Now - Vistos(f) < TimeSpan.FromSeconds(1) Then Continue For
+            End If
+            If Responder IsNot Nothing AndAlso Responder(f) Then
+                Vistos(f) = Date.Now
+                Continue For
+            End If
             Fechados.Add(f.Text & ": " & TextoDe(f))
             f.Close()
         Next
     End Sub
+
+    Private Function TemLista(ByVal c As Control) As Boolean
+        Return TypeOf c Is ListView OrElse c.Controls.Cast(Of Control)().Any(AddressOf TemLista)
+    End Function
 
     ''' <summary>The message of a MsgBox (Mono keeps it in a field), else the form's labels.</summary>
     Public Function TextoDe(ByVal f As Form) As String
