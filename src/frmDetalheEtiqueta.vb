@@ -192,6 +192,10 @@ Errtrap: Resume Next
         dblDistHor = System.Convert.ToDouble(numDistHor.Value)
         dblAltura = System.Convert.ToDouble(numAltura.Value)
         dblLargura = System.Convert.ToDouble(numLargura.Value)
+        ' Under Mono a whole number typed into a box can miss Value until Return is pressed: Value
+        ' is set from the number each box shows.
+        numEtColuna.Value = Val(numEtColuna.Text)
+        numEtLinha.Value = Val(numEtLinha.Text)
         Try
 
             strSQLtest = "Select Fabricante From tblFabricante " _

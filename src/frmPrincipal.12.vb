@@ -717,6 +717,9 @@ Inherits System.Windows.Forms.Form
                 ' InvalidCastException.
                 FlagEscreveXMl = True
                 FlagExecutaTrocaFabricante = True
+                ' The label and temp2.xml take the new template even when its barcode size is the
+                ' old one, so that no size box changes and none redraws.
+                Call IntDimensao()
             Catch ex As InvalidCastException
                 ' nada
             End Try

@@ -369,9 +369,12 @@ Partial Public Class frmPrincipal
                 Me.picImagemBase.Size = New Size(LarguraImagemPixel * EscalaAporte, AlturaImagemPixel * EscalaAporte)
                 Me.picImagemBase.SizeMode = PictureBoxSizeMode.StretchImage
                 ' Image.FromFile keeps the file open for as long as the Image lives, so the chosen
-                ' file stays locked while it is shown. It throws OutOfMemoryException for a file
+                ' file stays locked until it is collected. It throws OutOfMemoryException for a file
                 ' that is not a valid image.
                 Me.picImagemBase.Image = Image.FromFile(Caminho)
+                ' A 32-bit copy is shown: Mono's libgdiplus paints nothing for a 24-bit picture
+                ' (JPEG, RGB PNG) stretched to exactly its own size.
+                Me.picImagemBase.Image = New Bitmap(Me.picImagemBase.Image)
             Catch ex As OutOfMemoryException
                 Dim Msg01 As String = "Unable to load the image."
                 MsgBox(Msg01, vbCritical, "Error")

@@ -269,12 +269,14 @@ Partial Public Class frmPrincipal
             numLargura.Maximum = Variaveis.PLargura
 
             'Carregar altura e largura
+            ' Value, not Text: Mono's NumericUpDown can drop a Text assignment that Windows parses
+            ' on the next read, and the label is drawn and saved from Value.
             If cboSimbologias.SelectedIndex() <= Variaveis.PUltimoCod1D Then
-                numAltura.Text = Variaveis.PAltura - 3
-                numLargura.Text = Variaveis.PLargura
+                numAltura.Value = Variaveis.PAltura - 3
+                numLargura.Value = Variaveis.PLargura
             Else
-                numAltura.Text = 3
-                numLargura.Text = 30
+                numAltura.Value = 3
+                numLargura.Value = 30
                 IntDimensao()
             End If
             lblFormatoEtiqueta.Text = objLeitor.Item("Folha")
@@ -415,8 +417,8 @@ Erro:
             numLargura.Maximum = Variaveis.PLargura
 
             'Trazer as dimensões padrão
-            numAltura.Text = Variaveis.PAltura - 3
-            numLargura.Text = Variaveis.PLargura
+            numAltura.Value = Variaveis.PAltura - 3
+            numLargura.Value = Variaveis.PLargura
 
 
             lblFormatoEtiqueta.Text = objLeitor.Item("Folha")

@@ -47,6 +47,7 @@ Public Class DadosTests
         File.Copy(Path.Combine(Application.StartupPath, "def2.dat"), copia, True)
         Variaveis.CaminhoDef = "Provider=Microsoft.Jet.OLEDB.4.0; Data Source=" & copia
         Dim altura As Decimal = 30
+        Dim colunas As String = "2"
         Ui.Responder = Function(f As Form)
                            Dim det = TryCast(f, frmDetalheEtiqueta)
                            If det IsNot Nothing Then
@@ -54,8 +55,9 @@ Public Class DadosTests
                                det.txtFabricante.Text = "Acme"
                                det.numAltura.Value = altura
                                det.numLargura.Value = 60
-                               det.numEtColuna.Value = 2
-                               det.numEtLinha.Value = 8
+                               ' Columns and rows as typed into the boxes.
+                               det.numEtColuna.Text = colunas
+                               det.numEtLinha.Text = "8"
                                det.cboFolha.SelectedIndex = 1
                                det.cmdOk.PerformClick()
                                Return True
@@ -77,11 +79,12 @@ Public Class DadosTests
                        ' New: a template of a new manufacturer, which becomes its default.
                        frm.cmdNovo.PerformClick()
                        Assert.Contains("Test 100", frm.lstEtiqueta.Items.Cast(Of String)())
-                       Assert.Equal("Acme|A4|30|1|0", Linha(copia, "Test 100"))
+                       Assert.Equal("Acme|A4|30|1|0|2|8", Linha(copia, "Test 100"))
                        ' New with the same code updates it.
                        altura = 25.4D
+                       colunas = "3"
                        frm.cmdNovo.PerformClick()
-                       Assert.Equal("Acme|A4|25.4|1|0", Linha(copia, "Test 100"))
+                       Assert.Equal("Acme|A4|25.4|1|0|3|8", Linha(copia, "Test 100"))
                        ' Delete: the one in use and a shipped one refuse, the new one goes with its manufacturer.
                        Dim clique = GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                        For Each codigo In {PCodigo, "Avery(R) 5160 Address Label", "Test 100"}
@@ -140,9 +143,9 @@ Public Class DadosTests
         Assert.Equal({"Attention: Column was not found with the given name."}, Ui.Fechados.ToArray())
     End Sub
 
-    ''' <summary>Fabricante|Folha|Altura|EtiquetaDefault|Sistema of a template, Nothing when absent.</summary>
+    ''' <summary>Fabricante|Folha|Altura|EtiquetaDefault|Sistema|Colunas|Fileiras of a template, Nothing when absent.</summary>
     Private Shared Function Linha(ByVal banco As String, ByVal codigo As String) As String
-        Return Consulta(banco, "Select Fabricante, Folha, Altura, EtiquetaDefault, Sistema From tblEtiqueta Where Codigo='" & codigo & "'").FirstOrDefault()
+        Return Consulta(banco, "Select Fabricante, Folha, Altura, EtiquetaDefault, Sistema, Colunas, Fileiras From tblEtiqueta Where Codigo='" & codigo & "'").FirstOrDefault()
     End Function
 
     Private Shared Function Consulta(ByVal banco As String, ByVal sql As String) As List(Of String)

@@ -1,6 +1,6 @@
 ''' <summary>
-''' frmPrincipal's own controls: the symbology, the free text and the base image, as temp2.xml (the
-''' label a save copies to a .bf2) holds them after the form's handlers redraw.
+''' frmPrincipal's own controls: the symbology, the template, the free text and the base image, as
+''' temp2.xml (the label a save copies to a .bf2) holds them after the form's handlers redraw.
 ''' </summary>
 Public Class PrincipalTests
 
@@ -50,6 +50,25 @@ Public Class PrincipalTests
     End Sub
 
     <Fact>
+    Public Sub TemplateChangeDrawsAndSavesTheNewTemplate()
+        Ui.Run(Sub()
+                   Dim p As frmPrincipal = Etiqueta()
+                   ' Two heights the box shows alike: under Mono it then drops the next text it is given.
+                   p.numAltura.Value = 17
+                   p.numAltura.Value = 17.4D
+                   p.cboFabricante.SelectedItem = "Pimaco"
+                   Assert.Equal("Pimaco 6180 Address Label", Xml("Nome"))
+                   Assert.Equal("22.4", Xml("AlturaCod"))
+                   ' Herma 4347 to 8608: another template, the same barcode size.
+                   p.cboFabricante.SelectedItem = "Herma"
+                   p.cboModeloEtiqueta.SelectedItem = "Herma 8608 A5 Label"
+                   Assert.Equal("Herma 8608 A5 Label", Xml("Nome"))
+                   Assert.Equal("26.63", Xml("AlturaCod"))
+                   p.Dispose()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub FreeTextIsSavedErasedAndReopened()
         Ui.Run(Sub()
                    Dim p As frmPrincipal = Etiqueta()
@@ -83,17 +102,34 @@ Public Class PrincipalTests
                End Sub)
     End Sub
 
+    ''' <summary>The colour the screen shows in the middle of a control.</summary>
+    Private Shared Function NaTela(ByVal c As Control) As Color
+        c.FindForm().Refresh()
+        Application.DoEvents()
+        Using b As New Bitmap(1, 1), g As Graphics = Graphics.FromImage(b)
+            g.CopyFromScreen(c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2)), Point.Empty, b.Size)
+            Return b.GetPixel(0, 0)
+        End Using
+    End Function
+
     <Fact>
     Public Sub BaseImageFitsTheLabelAndKeepsItsProportionUnderThePadlock()
+        ' A 24-bit picture small enough for the label, then one too large for it.
+        Dim pequena As String = Path.Combine(Application.StartupPath, "base.jpg")
+        Using b As New Bitmap(40, 20, Imaging.PixelFormat.Format24bppRgb), g As Graphics = Graphics.FromImage(b)
+            g.Clear(Color.Red)
+            b.Save(pequena, Imaging.ImageFormat.Jpeg)
+        End Using
         Dim imagem As String = Path.Combine(Application.StartupPath, "base.png")
         Using b As New Bitmap(200, 100)
             b.Save(imagem, Imaging.ImageFormat.Png)
         End Using
+        Dim escolhida As String = pequena
         ' The file dialog: the picture's name, then Open.
         Ui.Responder = Function(f As Form)
                            Dim abrir = f.Controls.OfType(Of Button)().FirstOrDefault(Function(c) c.Text = "Open")
                            If abrir Is Nothing Then Return False
-                           f.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = imagem
+                           f.Controls.OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = escolhida
                            f.BeginInvoke(Sub() abrir.PerformClick())
                            Return True
                        End Function
@@ -102,6 +138,15 @@ Public Class PrincipalTests
                        Dim p As frmPrincipal = Etiqueta()
                        p.chkImagemBase.Checked = True
                        p.XtraTabControl1.SelectedTabPage = p.XtraTabPage6
+                       p.cmdCaminho.PerformClick()
+                       ' At its own size, below a lower barcode, the picture shows on the label.
+                       Assert.Equal(20D, p.numAlturaImagem.Value)
+                       p.numAltura.Value = 5
+                       p.numPosSupImagem.Value = 12
+                       Dim cor As Color = NaTela(p.picImagemBase)
+                       Assert.True(cor.R > 200 AndAlso cor.G < 60 AndAlso cor.B < 60, cor.ToString())
+
+                       escolhida = imagem
                        p.cmdCaminho.PerformClick()
                        Assert.Equal(imagem, p.txtCaminho.Text)
                        Assert.True(p.numAlturaImagem.Value <= CInt(PAltura / 25.4 * 72))
