@@ -60,7 +60,7 @@ Partial Class frmImpArquivoNovo
         Me.flexGrid.ColumnInfo = "3,0,0,0,0,85,Columns:"
         Me.flexGrid.Location = New System.Drawing.Point(11, 70)
         Me.flexGrid.Name = "flexGrid"
-        Me.flexGrid.Size = New System.Drawing.Size(395, 200)
+        Me.flexGrid.Size = New System.Drawing.Size(370, 200)
         Me.flexGrid.TabIndex = 2
         '
         'cmdIncluir

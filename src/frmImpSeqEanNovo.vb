@@ -40,8 +40,8 @@ Public Class frmImpSeqEanNovo
         End If
 
         ' Each value keeps the data digits the symbology takes before its check digit (EAN 8 7,
-        ' EAN 13 12, UPC A 11, EAN 14 13). ValCod, as for the label itself, keeps the digits only and
-        ' drops a check digit typed at the end of the initial value.
+        ' EAN 13 12, UPC A 11, EAN 14 13). ValCod, as for the label itself, keeps the digits only;
+        ' a check digit typed at the end of the initial value is left out of the count.
         Dim autobars As AutenticarCodigo = New AutenticarCodigo
         Dim Digitos As Integer
         Select Case TipoCod
@@ -54,7 +54,7 @@ Public Class frmImpSeqEanNovo
             Case Else
                 Digitos = 13
         End Select
-        Dim Valor As Decimal = Val(autobars.ValCod(TipoCod, txtValorInicial.Text))
+        Dim Valor As Decimal = Val(Mid(autobars.ValCod(TipoCod, txtValorInicial.Text), 1, Digitos))
         Dim Quant As Integer = Val(txtQuantidade.Text)
         Dim Codigo As String
 

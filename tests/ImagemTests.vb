@@ -88,6 +88,12 @@ Public Class ImagemTests
         Dim pdf = File.ReadAllText(Path.Combine(pasta, "code.pdf"))
         Assert.StartsWith("%PDF-", pdf)
         Assert.Contains("/Subtype/Image", pdf)
+        ' On the page the barcode measures what the PNG's pixels do at PDpi (points are 1/72 inch).
+        Dim pagina = PdfSharp.Pdf.IO.PdfReader.Open(Path.Combine(pasta, "code.pdf"), PdfSharp.Pdf.IO.PdfDocumentOpenMode.ReadOnly).Pages(0)
+        Dim conteudo = Text.Encoding.ASCII.GetString(pagina.Contents.CreateSingleContent().Stream.UnfilteredValue)
+        Dim escala = Text.RegularExpressions.Regex.Match(conteudo, "([\d.]+) 0 0 ([\d.]+) [\d.]+ [\d.]+ cm")
+        Assert.Equal(tamanho.Width * 72 / PDpi, Double.Parse(escala.Groups(1).Value, Globalization.CultureInfo.InvariantCulture), 1)
+        Assert.Equal(tamanho.Height * 72 / PDpi, Double.Parse(escala.Groups(2).Value, Globalization.CultureInfo.InvariantCulture), 1)
     End Sub
 
     <Fact>

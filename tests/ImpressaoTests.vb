@@ -138,6 +138,18 @@ Public Class ImpressaoTests
         Assert.Equal({"Attention: AI Code as not found in your code."}, Ui.Fechados)
         Assert.Equal(4, paineis.Count)
         Assert.Equal({"1|(10)AB01", "2|(10)AB02", "3|(10)AB03"}, paineis(3))
+        ' EAN 14: ValCod keeps all 14 digits; the count still runs over the 13 data digits.
+        Etiqueta(15, False)
+        PTipoImpressao = 1
+        paineis.AddRange(AbrePaineis(Sub()
+                                     Dim frm As New frmImpSeqEanNovo
+                                     frm.Show()
+                                     frm.txtValorInicial.Text = "17891234560015"
+                                     frm.txtQuantidade.Text = "2"
+                                     frm.cmdImprimir.PerformClick()
+                                     frm.Close()
+                                 End Sub))
+        Assert.Equal({"1|1789123456001", "2|1789123456002"}, paineis(4))
     End Sub
 
     <Fact>
@@ -151,6 +163,8 @@ Public Class ImpressaoTests
                                   frm.Show()
                                   frm.cmdImprimir.PerformClick()
                                   Assert.Equal("Required field.", frm.ErrorProvider1.GetError(frm.flexGrid))
+                                  ' The mark, beside the grid, is inside the window.
+                                  Assert.True(frm.flexGrid.Right + frm.ErrorProvider1.Icon.Width <= frm.ClientSize.Width)
                                   ' Typed: two of A, an empty row, one of B.
                                   frm.flexGrid.SetData(1, 0, "2")
                                   frm.flexGrid.SetData(1, 1, "A")
