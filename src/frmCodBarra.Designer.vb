@@ -185,6 +185,7 @@ Partial Class frmCodBarra
         '
         'cboSimbologias
         '
+        Me.cboSimbologias.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboSimbologias.FormattingEnabled = True
         Me.cboSimbologias.Location = New System.Drawing.Point(112, 41)
         Me.cboSimbologias.Name = "cboSimbologias"

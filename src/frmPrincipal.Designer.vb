@@ -803,6 +803,7 @@ Partial Class frmPrincipal
         '
         'cboSimbologias
         '
+        Me.cboSimbologias.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cboSimbologias.FormattingEnabled = True
         Me.cboSimbologias.Location = New System.Drawing.Point(119, 18)
         Me.cboSimbologias.Name = "cboSimbologias"
