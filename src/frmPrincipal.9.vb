@@ -269,14 +269,14 @@ Partial Public Class frmPrincipal
             numLargura.Maximum = Variaveis.PLargura
 
             'Carregar altura e largura
-            ' Value, not Text: Mono's NumericUpDown can drop a Text assignment that Windows parses
-            ' on the next read, and the label is drawn and saved from Value.
+            ' Value, not Text: Mono's NumericUpDown can drop a Text assignment that Windows parses,
+            ' within Maximum, on the next read; the label is drawn and saved from Value.
             If cboSimbologias.SelectedIndex() <= Variaveis.PUltimoCod1D Then
                 numAltura.Value = Variaveis.PAltura - 3
                 numLargura.Value = Variaveis.PLargura
             Else
                 numAltura.Value = 3
-                numLargura.Value = 30
+                numLargura.Value = Math.Min(30, Variaveis.PLargura)
                 IntDimensao()
             End If
             lblFormatoEtiqueta.Text = objLeitor.Item("Folha")
