@@ -102,6 +102,41 @@ Public Class PrincipalTests
                End Sub)
     End Sub
 
+    ''' <summary>Text that replaces a box's text in one edit, as a keystroke over the selected text does; then the box is left for another.</summary>
+    Private Shared Sub Digita(ByVal caixa As NumericUpDown, ByVal digito As String, ByVal outra As Control)
+        caixa.Focus()
+        caixa.Text = digito
+        outra.Focus()
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub NumberBoxesKeepAOneKeystrokeEditWhenLeft()
+        ' Barcode > Measures: a height of two digits, then one of one digit, then Ok.
+        Ui.Responder = Function(f As Form)
+                           Dim cod = TryCast(f, frmCodBarra)
+                           If cod Is Nothing Then Return False
+                           Digita(cod.numAltura, "12", cod.numLargura)
+                           Digita(cod.numAltura, "7", cod.numLargura)
+                           cod.cmdConfigurar.PerformClick()
+                           Return True
+                       End Function
+        Try
+            Ui.Run(Sub()
+                       Dim p As frmPrincipal = Etiqueta()
+                       Digita(p.numAltura, "8", p.numLargura)
+                       Assert.Equal("8", Xml("AlturaCod"))
+                       Digita(p.numAltura, "9", p.numLargura)
+                       Assert.Equal("9", Xml("AlturaCod"))
+                       p.mnuMedidas.PerformClick()
+                       Assert.Equal(7D, p.numAltura.Value)
+                       p.Dispose()
+                   End Sub)
+        Finally
+            Ui.Responder = Nothing
+        End Try
+    End Sub
+
     ''' <summary>The colour the screen shows in the middle of a control.</summary>
     Private Shared Function NaTela(ByVal c As Control) As Color
         c.FindForm().Refresh()
