@@ -807,10 +807,6 @@ Inherits System.Windows.Forms.Form
     End Sub
 
     ''' <summary>
-    ''' Every appearance control (sizes, font sizes, colours and positions of the barcode, the free
-    ''' text and the base image) redraws the preview through IntDimensao.
-    ''' </summary>
-    ''' <summary>
     ''' A number box that is left takes its Value from the text it shows, within its limits, as the
     ''' box parses it on Windows; Mono can drop an edit of one keystroke.
     ''' </summary>
@@ -819,6 +815,10 @@ Inherits System.Windows.Forms.Form
         If Decimal.TryParse(sender.Text, valor) Then sender.Value = Math.Max(sender.Minimum, Math.Min(sender.Maximum, valor))
     End Sub
 
+    ''' <summary>
+    ''' Every appearance control (sizes, font sizes, colours and positions of the barcode, the free
+    ''' text and the base image) redraws the preview through IntDimensao.
+    ''' </summary>
     Private Sub numTamanhoFonte_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numTamanhoFonte.ValueChanged, numTamanhoFonteTexto.ValueChanged, numAltura.ValueChanged, numLargura.ValueChanged
         Call IntDimensao()
     End Sub
