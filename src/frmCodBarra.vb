@@ -365,12 +365,12 @@ Public Class frmCodBarra
         End Sub
 
         ''' <summary>
-        ''' A number box that is left takes its Value from the text it shows, within its limits, as
-        ''' the box parses it on Windows; Mono can drop an edit of one keystroke.
+        ''' A number box that is left with an edited text takes its Value from that text, within its limits,
+        ''' as the box parses it on Windows; Mono can drop an edit of one keystroke.
         ''' </summary>
         Private Sub numCaixa_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numAltura.Leave, numLargura.Leave, numMargem.Leave, numEspessura.Leave
             Dim valor As Decimal
-            If Decimal.TryParse(sender.Text, valor) Then sender.Value = Math.Max(sender.Minimum, Math.Min(sender.Maximum, valor))
+            If sender.Text <> CDec(sender.Value).ToString("F" & sender.DecimalPlaces) AndAlso Decimal.TryParse(sender.Text, valor) Then sender.Value = Math.Max(sender.Minimum, Math.Min(sender.Maximum, valor))
         End Sub
 
         Private Sub cmdSair_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSair.Click

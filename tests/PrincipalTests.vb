@@ -112,18 +112,38 @@ Public Class PrincipalTests
 
     <Fact>
     Public Sub NumberBoxesKeepAOneKeystrokeEditWhenLeft()
-        ' Barcode > Measures: a height of two digits, then one of one digit, then Ok.
+        ' Barcode > Measures: first Height and Width passed through with no edit, then a height of
+        ' two digits, then one of one digit; each time Ok.
+        Dim edita As Boolean = False
         Ui.Responder = Function(f As Form)
                            Dim cod = TryCast(f, frmCodBarra)
                            If cod Is Nothing Then Return False
-                           Digita(cod.numAltura, "12", cod.numLargura)
-                           Digita(cod.numAltura, "7", cod.numLargura)
+                           If edita Then
+                               Digita(cod.numAltura, "12", cod.numLargura)
+                               Digita(cod.numAltura, "7", cod.numLargura)
+                           Else
+                               cod.numAltura.Focus()
+                               cod.numLargura.Focus()
+                               cod.txtValor.Focus()
+                               Application.DoEvents()
+                           End If
                            cod.cmdConfigurar.PerformClick()
                            Return True
                        End Function
         Try
             Ui.Run(Sub()
                        Dim p As frmPrincipal = Etiqueta()
+                       ' The template's size, with decimals the boxes do not show, stays when the boxes are only passed through.
+                       p.numAltura.Focus()
+                       p.numLargura.Focus()
+                       p.txtValor.Focus()
+                       Application.DoEvents()
+                       Assert.Equal("16.05", Xml("AlturaCod"))
+                       Assert.Equal("57.15", Xml("LarguraCod"))
+                       p.mnuMedidas.PerformClick()
+                       Assert.Equal(57.15D, p.numLargura.Value)
+                       Assert.Equal("16.05", Xml("AlturaCod"))
+                       edita = True
                        Digita(p.numAltura, "8", p.numLargura)
                        Assert.Equal("8", Xml("AlturaCod"))
                        Digita(p.numAltura, "9", p.numLargura)
